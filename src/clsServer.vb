@@ -185,8 +185,8 @@ Public Class clsSked
                     Return Callsign.CompareTo(otherSked.Callsign)
                 End If
             Else
-                'Unless we got a Monday and this is the Sunday entry for that Monday
-                If otherSked.SkedDate = "Saturday" And SkedDate <> "Monday" _
+                ' Different days sort Saturday, then Sunday, then Monday, as the Day box lists them
+                If otherSked.SkedDate = "Saturday" _
                     Or (otherSked.SkedDate = "Sunday" And SkedDate = "Monday") Then
                     Return 1
                 Else

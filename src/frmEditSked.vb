@@ -77,8 +77,8 @@ Public Class frmEditSked
         cmbFrequency.Text = frmMain.Server.Stations(stationIndex).Skeds(skedIndex).Frequency
         txtCallsign.Text = frmMain.Server.Stations(stationIndex).Skeds(skedIndex).Callsign
         cmbSkedDate.Text = frmMain.Server.Stations(stationIndex).Skeds(skedIndex).SkedDate
-        mskTime.Text = frmMain.Server.Stations(stationIndex).Skeds(skedIndex).Time.ToString
-        mskDuration.Text = frmMain.Server.Stations(stationIndex).Skeds(skedIndex).Duration.ToString
+        mskTime.Text = frmMain.Server.Stations(stationIndex).Skeds(skedIndex).Time.ToString("0000")
+        mskDuration.Text = frmMain.Server.Stations(stationIndex).Skeds(skedIndex).Duration.ToString("00")
 
     End Sub
 End Class

@@ -86,7 +86,7 @@ Public Class frmMain
         If Server.Stations(tmpstation).Skeds.Length < 14 Then
             maxDisp = Server.Stations(tmpstation).Skeds.Length - 1
         Else
-            maxDisp = 13 + displayPosition
+            maxDisp = Math.Min(13 + displayPosition, Server.Stations(tmpstation).Skeds.Length - 1)
         End If
 
         ' TableArray holds four 14-row columns, with day at 0, time at 14, frequency at 28 and
@@ -101,16 +101,13 @@ Public Class frmMain
         For tmp = 0 To (maxDisp) - displayPosition
             tmptime = ""
             TableArray(tmp).Text = Server.Stations(tmpstation).Skeds(tmp + displayPosition).SkedDate
-            ' Time is stored as an HHMM integer, so times before 10:00 need a leading zero, e.g.
-            ' 930 becomes "0930".
-            If Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time < 1000 Then tmptime = "0"
-            tmptime &= Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time.ToString
-            ' The end time adds minutes to HHMM and then carries into the hour, e.g. 1355 + 10 =
-            ' 1365 becomes 1405. The start and end are joined with no separator, e.g. "13551405".
-            tmpEndTime = Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time + Server.Stations(tmpstation).Skeds(tmp + displayPosition).Duration
-            If tmpEndTime Mod 100 >= 60 Then tmpEndTime = tmpEndTime + 100 - 60
-            If tmpEndTime < 1000 Then tmptime &= "0"
-            tmptime &= tmpEndTime.ToString
+            ' Time is stored as an HHMM integer and shown as four digits, e.g. 30 becomes "0030".
+            tmptime = Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time.ToString("0000")
+            ' The end time is counted in minutes from midnight and wraps past 24:00, e.g. 1350 + 99
+            ' gives 1529 and 2355 + 10 gives 0005. The start and end are joined with no separator,
+            ' e.g. "13551405".
+            tmpEndTime = ((Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time \ 100) * 60 + Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time Mod 100 + Server.Stations(tmpstation).Skeds(tmp + displayPosition).Duration) Mod 1440
+            tmptime &= ((tmpEndTime \ 60) * 100 + tmpEndTime Mod 60).ToString("0000")
 
             TableArray(tmp + 14).Text = tmptime
             TableArray(tmp + 28).Text = Server.Stations(tmpstation).Skeds(tmp + displayPosition).Frequency
