@@ -99,7 +99,6 @@ Public Class frmMain
         Next
 
         For tmp = 0 To (maxDisp) - displayPosition
-            tmptime = ""
             TableArray(tmp).Text = Server.Stations(tmpstation).Skeds(tmp + displayPosition).SkedDate
             ' Time is stored as an HHMM integer and shown as four digits, e.g. 30 becomes "0030".
             tmptime = Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time.ToString("0000")
