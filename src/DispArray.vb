@@ -151,11 +151,12 @@ Public Class DispArray
         ' displayPosition 10 gives sked 12.
         skedIndex = parentistab - 56 + frmMain.displayPosition
         ' The station comes from the main form's current selection, not from the row. A result of
-        ' -1 means no match, and then no dialog opens.
+        ' -1 means no match, and a row with no sked behind it opens no dialog either.
         stationIndex = frmMain.Server.FindStation(frmMain.cmbStation.Text)
-        If stationIndex > -1 Then
+        If stationIndex > -1 AndAlso skedIndex < frmMain.Server.Stations(stationIndex).Skeds.Length Then
             ' Both indices must be set before Show, because the dialog's Load handler reads them
-            ' to fill its fields.
+            ' to fill its fields. An open dialog is closed first, so that Load fills it anew.
+            frmEditSked.Close()
             frmEditSked.stationIndex = stationIndex
             frmEditSked.skedIndex = skedIndex
             frmEditSked.Show()
@@ -168,7 +169,8 @@ Public Class DispArray
         ' Delete buttons carry tags 70 to 83, so tag 70 is visible row 0.
         skedIndex = parentistab - 70 + frmMain.displayPosition
         stationIndex = frmMain.Server.FindStation(frmMain.cmbStation.Text)
-        If stationIndex > -1 Then
+        ' A row with no sked behind it deletes nothing.
+        If stationIndex > -1 AndAlso skedIndex < frmMain.Server.Stations(stationIndex).Skeds.Length Then
             frmMain.Server.Stations(stationIndex).RemoveSked(skedIndex)
         End If
         ' The grid is redrawn even when no station matched.

@@ -29,6 +29,8 @@ Public Class clsServer
         For index = 0 To Stations.Length - 1
             If Stations(index).StationName = StationName Then Exit For
         Next
+        ' no station has this name
+        If index = Stations.Length Then Exit Sub
         ' found it
         If (Stations.Length = 1) Then
             ReDim Stations(-1)
@@ -185,13 +187,15 @@ Public Class clsSked
                     Return Callsign.CompareTo(otherSked.Callsign)
                 End If
             Else
-                ' Different days sort Saturday, then Sunday, then Monday, as the Day box lists them
-                If otherSked.SkedDate = "Saturday" _
-                    Or (otherSked.SkedDate = "Sunday" And SkedDate = "Monday") Then
-                    Return 1
-                Else
-                    Return -1
-                End If
+                ' Different days sort Saturday, then Sunday, then Monday, as the Day box lists them,
+                ' and any other day typed into the box after those, in name order
+                Dim days() As String = {"Saturday", "Sunday", "Monday"}
+                Dim thisDay As Integer = Array.IndexOf(days, SkedDate)
+                Dim otherDay As Integer = Array.IndexOf(days, otherSked.SkedDate)
+                If thisDay = -1 Then thisDay = days.Length
+                If otherDay = -1 Then otherDay = days.Length
+                If thisDay = otherDay Then Return SkedDate.CompareTo(otherSked.SkedDate)
+                Return thisDay.CompareTo(otherDay)
             End If
         Else
             Throw New ArgumentException("Object is not a sked")

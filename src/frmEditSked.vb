@@ -29,8 +29,9 @@ Public Class frmEditSked
         ' perform final validation here
         Try
             ' The mask strips the colon, so 12:30 arrives as "1230" and is stored as 1230. An
-            ' empty field throws and aborts the save.
+            ' empty field, an hour past 23 or a minute past 59 throws and aborts the save.
             tmp_sked.Time = Convert.ToInt32(mskTime.Text)
+            If tmp_sked.Time \ 100 > 23 Or tmp_sked.Time Mod 100 > 59 Then Throw New FormatException()
         Catch
             MsgBox("Invalid Sked Time!", MsgBoxStyle.Critical, "Error")
             Exit Sub

@@ -49,6 +49,7 @@ Public Class frmMain
 
     Private Sub cmdSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetup.Click
         Dim tmpCount As Integer
+        frmSetup.lstStations.Items.Clear()
         If Server.Stations.Length > 0 Then
             For tmpCount = 0 To Server.Stations.Length - 1
                 frmSetup.lstStations.Items.Add(Server.Stations(tmpCount).StationName)
@@ -268,8 +269,9 @@ Public Class frmMain
         tmpSked.SkedDate = cmbSkedDate.Text
         Try
             ' The mask drops literals, so "09:30" reaches here as "0930" and gives 930. An empty
-            ' box throws and aborts the sked.
+            ' box, an hour past 23 or a minute past 59 throws and aborts the sked.
             tmpSked.Time = Convert.ToInt32(mskTime.Text)
+            If tmpSked.Time \ 100 > 23 Or tmpSked.Time Mod 100 > 59 Then Throw New FormatException()
         Catch
             MsgBox("Invalid Sked Time!", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "Error")
             Exit Sub

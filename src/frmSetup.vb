@@ -33,6 +33,7 @@ Public Class frmSetup
       If frmMain.Server.Stations(i).StationName = lstStations.SelectedItem Then
         frmEditStation.txtStationName.Text = frmMain.Server.Stations(i).StationName
         frmEditStation.mskStationIP.Text = frmMain.Server.Stations(i).StationIP
+        frmEditStation.lstFrequencies.Items.Clear()
         For j = 0 To frmMain.Server.Stations(i).Frequencies.Count - 1
           frmEditStation.lstFrequencies.Items.Add(frmMain.Server.Stations(i).Frequencies.Item(j))
         Next

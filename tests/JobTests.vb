@@ -97,6 +97,8 @@ Public Class JobTests
         Run(Ini(Station("Home", ThisIP, {"A1 Saturday 5 7.0 1000", "B2 Sunday 20 3.5 1100"}), Station("Away", AwayIP, {})),
             Sub()
                 Dim main = Shown()
+                ' Edit on another row while the editor is open shows that row's sked.
+                RowButton(main, 4, 0).PerformClick()
                 RowButton(main, 4, 1).PerformClick()
                 Dim edit = Forms.frmEditSked
                 Assert.Equal({"Home", "3.5", "B2", "Sunday"}, {edit.cmbStation.Text, edit.cmbFrequency.Text, edit.txtCallsign.Text, edit.cmbSkedDate.Text})
@@ -122,6 +124,16 @@ Public Class JobTests
                 Dim main = Shown()
                 RowButton(main, 5, 1).PerformClick()
                 Assert.Equal({"K0", "K2", ""}, {0, 1, 2}.Select(Function(r) Row(main, r)(3)))
+                ' A row with no sked behind it deletes nothing and opens no editor.
+                Dim thrown As Exception = Nothing
+                Dim record As Threading.ThreadExceptionEventHandler = Sub(s, e) thrown = e.Exception
+                AddHandler Application.ThreadException, record
+                RowButton(main, 5, 2).PerformClick()
+                RowButton(main, 4, 2).PerformClick()
+                RemoveHandler Application.ThreadException, record
+                Assert.Equal({"K0", "K2"}, main.Server.Stations(0).Skeds.Select(Function(s) s.Callsign))
+                Assert.Null(thrown)
+                Assert.Equal(1, Application.OpenForms.Count)
             End Sub)
     End Sub
 
@@ -159,14 +171,17 @@ Public Class JobTests
 
     <Fact>
     Sub EditStationRenamesReaddressesAndKeepsFrequencies()
-        Run(Ini(Station("Home", ThisIP, {}), Station("Away", AwayIP, {}, "3.5")),
+        Run(Ini(Station("Home", ThisIP, {}, "1.8"), Station("Away", AwayIP, {}, "3.5")),
             Sub()
                 Dim main = Shown()
                 main.cmdSetup.PerformClick()
-                Forms.frmSetup.lstStations.SelectedItem = "Away"
-                Forms.frmSetup.cmdEdit.PerformClick()
+                ' Edit on another station while the editor is open lists only that station's frequencies.
+                For Each name In {"Home", "Away"}
+                    Forms.frmSetup.lstStations.SelectedItem = name
+                    Forms.frmSetup.cmdEdit.PerformClick()
+                Next
                 Dim edit = Forms.frmEditStation, away = main.Server.Stations(1)
-                Assert.Equal({"Away", AwayIP, "3.5"}, {edit.txtStationName.Text, edit.mskStationIP.Text, edit.lstFrequencies.Items(0)})
+                Assert.Equal({"Away", AwayIP, "3.5"}, {edit.txtStationName.Text, edit.mskStationIP.Text}.Concat(edit.lstFrequencies.Items.Cast(Of String)()))
                 edit.txtStationName.Text = "Home"
                 Assert.Equal("Station with this name already exists.", Answer(DialogResult.OK, AddressOf edit.cmdSave.PerformClick))
                 edit.txtStationName.Text = "Bay"

@@ -49,6 +49,9 @@ Public Class RuleTests
 
         server.RemoveStation("A")
         server.RemoveStation("C")
+        ' A name that matches no station removes nothing.
+        server.RemoveStation("B")
+        Assert.Equal({"D"}, server.Stations.Select(Function(s) s.StationName))
         server.RemoveStation("D")
         Assert.Empty(server.Stations)
     End Sub
@@ -61,6 +64,12 @@ Public Class RuleTests
             Array.Sort(skeds)
             Assert.Equal(days, skeds.Select(Function(s) s.SkedDate))
         Next
+        ' A day typed into the Day box sorts after those three, in name order, whichever way it is compared.
+        Dim typed = {"Wednesday", "Monday", "Tuesday", "Saturday"}.Select(Function(d) Sked("K", d, 1000)).ToArray()
+        Assert.Equal(1, typed(0).CompareTo(typed(2)))
+        Assert.Equal(-1, typed(2).CompareTo(typed(0)))
+        Array.Sort(typed)
+        Assert.Equal({"Saturday", "Monday", "Tuesday", "Wednesday"}, typed.Select(Function(s) s.SkedDate))
     End Sub
 
     <Fact>
