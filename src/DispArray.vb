@@ -30,10 +30,10 @@ Public Class DispArray
         ' setup the collection elements
         ' each record will take up one tile
         ' Columns:
-        ' 0 - S Callsign (text)
-        ' 1 - S Freq (text)
-        ' 2 - S Date (text)
-        ' 3 - S Time (text)
+        ' 0 - S Day (text)
+        ' 1 - S Time (masked text)
+        ' 2 - S Freq (text)
+        ' 3 - S Callsign (text)
         ' 4 - Edit button
         ' 5 - Delete button
         Dim txtbox As TextBox
@@ -50,22 +50,22 @@ Public Class DispArray
             txtbox.Tag = i
             txtbox.TabStop = False
         Next
-        Dim skedDateBox As MaskedTextBox
+        Dim skedTimeBox As MaskedTextBox
         For i As Integer = 0 To 13
-            skedDateBox = New MaskedTextBox
-            List.Add(skedDateBox)       ' add to collection
-            HostForm.Controls.Add(skedDateBox)       ' add to form
-            HostTable.Controls.Add(skedDateBox, 1, i + 1)   ' add to table
-            skedDateBox.Dock = DockStyle.Fill
-            skedDateBox.ReadOnly = True
-            skedDateBox.TextAlign = HorizontalAlignment.Center
-            skedDateBox.BackColor = Color.White
+            skedTimeBox = New MaskedTextBox
+            List.Add(skedTimeBox)       ' add to collection
+            HostForm.Controls.Add(skedTimeBox)       ' add to form
+            HostTable.Controls.Add(skedTimeBox, 1, i + 1)   ' add to table
+            skedTimeBox.Dock = DockStyle.Fill
+            skedTimeBox.ReadOnly = True
+            skedTimeBox.TextAlign = HorizontalAlignment.Center
+            skedTimeBox.BackColor = Color.White
             ' With ExcludePromptAndLiterals, Text holds only the digits, so a range shown as 08:00
             ' - 10:00 reads back as "08001000".
-            skedDateBox.Mask = "##:## - ##:##"
-            skedDateBox.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-            skedDateBox.Tag = i + 14
-            skedDateBox.TabStop = False
+            skedTimeBox.Mask = "##:## - ##:##"
+            skedTimeBox.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
+            skedTimeBox.Tag = i + 14
+            skedTimeBox.TabStop = False
         Next
         For i As Integer = 0 To 13
             txtbox = New TextBox
@@ -144,12 +144,12 @@ Public Class DispArray
     ''' sked list.
     ''' </summary>
     Public Sub EditButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim parentistab As Integer = CType(CType(sender, Button).Tag, Integer)
+        Dim buttonTag As Integer = CType(CType(sender, Button).Tag, Integer)
         Dim stationIndex As Integer
         Dim skedIndex As Integer
         ' Adding displayPosition turns the visible row into a list index, e.g. tag 58 with
         ' displayPosition 10 gives sked 12.
-        skedIndex = parentistab - 56 + frmMain.displayPosition
+        skedIndex = buttonTag - 56 + frmMain.displayPosition
         ' The station comes from the main form's current selection, not from the row. A result of
         ' -1 means no match, and a row with no sked behind it opens no dialog either.
         stationIndex = frmMain.Server.FindStation(frmMain.cmbStation.Text)
@@ -163,11 +163,11 @@ Public Class DispArray
         End If
     End Sub
     Public Sub DeleteButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim parentistab As Integer = CType(CType(sender, Button).Tag, Integer)
+        Dim buttonTag As Integer = CType(CType(sender, Button).Tag, Integer)
         Dim stationIndex As Integer
         Dim skedIndex As Integer
         ' Delete buttons carry tags 70 to 83, so tag 70 is visible row 0.
-        skedIndex = parentistab - 70 + frmMain.displayPosition
+        skedIndex = buttonTag - 70 + frmMain.displayPosition
         stationIndex = frmMain.Server.FindStation(frmMain.cmbStation.Text)
         ' A row with no sked behind it deletes nothing.
         If stationIndex > -1 AndAlso skedIndex < frmMain.Server.Stations(stationIndex).Skeds.Length Then
