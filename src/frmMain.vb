@@ -64,30 +64,30 @@ Public Class frmMain
     
     Public Sub Render()
         Dim tmp As Integer
-        Dim tmpstation As Integer
+        Dim stationIndex As Integer
         Dim tmptime As String
         Dim tmpEndTime As Integer
 
         If cmbStation.Text = "" Then
             Exit Sub
         Else
-            tmpstation = Server.FindStation(cmbStation.Text)
-            If tmpstation = -1 Then
+            stationIndex = Server.FindStation(cmbStation.Text)
+            If stationIndex = -1 Then
                 MsgBox("Invalid Station - Cannot Display Skeds", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
             End If
             ' Sorting in place keeps the stored order the same as the scrolled order. Array.Sort
             ' needs the sked elements to be comparable.
-            Array.Sort(Server.Stations(tmpstation).Skeds)
+            Array.Sort(Server.Stations(stationIndex).Skeds)
         End If
 
         Dim maxDisp As Integer
         ' Fewer than 14 skeds shows them all; otherwise a window of 14 rows starts at
         ' displayPosition.
-        If Server.Stations(tmpstation).Skeds.Length < 14 Then
-            maxDisp = Server.Stations(tmpstation).Skeds.Length - 1
+        If Server.Stations(stationIndex).Skeds.Length < 14 Then
+            maxDisp = Server.Stations(stationIndex).Skeds.Length - 1
         Else
-            maxDisp = Math.Min(13 + displayPosition, Server.Stations(tmpstation).Skeds.Length - 1)
+            maxDisp = Math.Min(13 + displayPosition, Server.Stations(stationIndex).Skeds.Length - 1)
         End If
 
         ' TableArray holds four 14-row columns, with day at 0, time at 14, frequency at 28 and
@@ -100,18 +100,18 @@ Public Class frmMain
         Next
 
         For tmp = 0 To (maxDisp) - displayPosition
-            TableArray(tmp).Text = Server.Stations(tmpstation).Skeds(tmp + displayPosition).SkedDate
+            TableArray(tmp).Text = Server.Stations(stationIndex).Skeds(tmp + displayPosition).SkedDate
             ' Time is stored as an HHMM integer and shown as four digits, e.g. 30 becomes "0030".
-            tmptime = Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time.ToString("0000")
+            tmptime = Server.Stations(stationIndex).Skeds(tmp + displayPosition).Time.ToString("0000")
             ' The end time is counted in minutes from midnight and wraps past 24:00, e.g. 1350 + 99
             ' gives 1529 and 2355 + 10 gives 0005. The start and end are joined with no separator,
             ' e.g. "13551405".
-            tmpEndTime = ((Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time \ 100) * 60 + Server.Stations(tmpstation).Skeds(tmp + displayPosition).Time Mod 100 + Server.Stations(tmpstation).Skeds(tmp + displayPosition).Duration) Mod 1440
+            tmpEndTime = ((Server.Stations(stationIndex).Skeds(tmp + displayPosition).Time \ 100) * 60 + Server.Stations(stationIndex).Skeds(tmp + displayPosition).Time Mod 100 + Server.Stations(stationIndex).Skeds(tmp + displayPosition).Duration) Mod 1440
             tmptime &= ((tmpEndTime \ 60) * 100 + tmpEndTime Mod 60).ToString("0000")
 
             TableArray(tmp + 14).Text = tmptime
-            TableArray(tmp + 28).Text = Server.Stations(tmpstation).Skeds(tmp + displayPosition).Frequency
-            TableArray(tmp + 42).Text = Server.Stations(tmpstation).Skeds(tmp + displayPosition).Callsign
+            TableArray(tmp + 28).Text = Server.Stations(stationIndex).Skeds(tmp + displayPosition).Frequency
+            TableArray(tmp + 42).Text = Server.Stations(stationIndex).Skeds(tmp + displayPosition).Callsign
         Next
 
         If displayPosition > 0 Then
@@ -122,16 +122,16 @@ Public Class frmMain
 
         ' Down stays enabled only while more than 14 skeds lie at or past displayPosition, which
         ' caps displayPosition at Length - 14.
-        If Server.Stations(tmpstation).Skeds.Length - displayPosition > 14 Then
+        If Server.Stations(stationIndex).Skeds.Length - displayPosition > 14 Then
             cmdDown.Enabled = True
         Else
             cmdDown.Enabled = False
         End If
 
         cmbFrequency.Items.Clear()
-        If Server.Stations(tmpstation).Frequencies.Count > 0 Then
-            For tmp = 0 To Server.Stations(tmpstation).Frequencies.Count - 1
-                cmbFrequency.Items.Add(Server.Stations(tmpstation).Frequencies(tmp))
+        If Server.Stations(stationIndex).Frequencies.Count > 0 Then
+            For tmp = 0 To Server.Stations(stationIndex).Frequencies.Count - 1
+                cmbFrequency.Items.Add(Server.Stations(stationIndex).Frequencies(tmp))
             Next
             cmbFrequency.Text = cmbFrequency.Items(0)
         End If
@@ -188,14 +188,14 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDown.Click
-        Dim tmpInt As Integer
-        tmpInt = Server.FindStation(cmbStation.Text)
-        If tmpInt < 0 Then
+        Dim stationIndex As Integer
+        stationIndex = Server.FindStation(cmbStation.Text)
+        If stationIndex < 0 Then
             Exit Sub
         End If
         ' This matches the limit Render uses for cmdDown, so scrolling never moves past the last
         ' full page.
-        If Server.Stations(tmpInt).Skeds.Length - displayPosition <= 14 Then
+        If Server.Stations(stationIndex).Skeds.Length - displayPosition <= 14 Then
             Exit Sub
         End If
 
@@ -214,15 +214,15 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseWheel
-        Dim tmpInt As Integer
+        Dim stationIndex As Integer
         If e.Delta < 0 Then
-            tmpInt = Server.FindStation(cmbStation.Text)
-            If tmpInt < 0 Then
+            stationIndex = Server.FindStation(cmbStation.Text)
+            If stationIndex < 0 Then
                 Exit Sub
             End If
             ' This is the same page limit as cmdDown_Click, because the wheel scrolls the same
             ' window.
-            If Server.Stations(tmpInt).Skeds.Length - displayPosition <= 14 Then
+            If Server.Stations(stationIndex).Skeds.Length - displayPosition <= 14 Then
                 Exit Sub
             End If
 
@@ -255,7 +255,7 @@ Public Class frmMain
     
     Private Sub Schedule()
         Dim tmpSked As New clsSked
-        Dim tmpInt As Integer
+        Dim stationIndex As Integer
 
         tmpSked.Callsign = txtCallsign.Text
         Try
@@ -279,8 +279,8 @@ Public Class frmMain
 
         If Server.Stations.Length > 0 Then
             Dim configFound As Boolean = False
-            For tmpInt = 0 To Server.Stations.Length - 1
-                If Server.Stations(tmpInt).StationName = cmbStation.Text Then
+            For stationIndex = 0 To Server.Stations.Length - 1
+                If Server.Stations(stationIndex).StationName = cmbStation.Text Then
                     configFound = True
                     Exit For
                 End If
@@ -293,9 +293,9 @@ Public Class frmMain
             MsgBox("Invalid Station Name!", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "Error")
             Exit Sub
         End If
-        ' tmpInt is the matching index here because the loop exits on a match, and every non-match
-        ' path has already returned.
-        Server.Stations(tmpInt).AddSked(tmpSked)
+        ' stationIndex is the matching index here because the loop exits on a match, and every
+        ' non-match path has already returned.
+        Server.Stations(stationIndex).AddSked(tmpSked)
         ' The view returns to this machine's own station after adding a sked for another station.
         If Client.ClientName <> "NO STATION ASSIGNED" Then cmbStation.Text = Client.ClientName
 
