@@ -41,7 +41,6 @@ Public Class clsServer
             Dim i As Integer
             ' recreate
             For i = 0 To tempStation.Length - 1
-                tempStation(i) = New clsStation()
                 ' Skips the removed slot. For example, with 4 stations and index 1, tempStation
                 ' receives entries 0, 2 and 3.
                 If lastIndex = index Then lastIndex = lastIndex + 1
@@ -52,7 +51,6 @@ Public Class clsServer
             ReDim Stations(tempStation.Length - 1)
             ' get back values
             For i = 0 To tempStation.Length - 1
-                Stations(i) = New clsStation()
                 Stations(i) = tempStation(i)
             Next
         End If
@@ -96,9 +94,8 @@ Public Class clsServer
         My.Computer.FileSystem.WriteAllText(filename, fileContents, False)
     End Sub
     Public Sub ReadServer(ByVal filename As String)
-        Dim exists As Boolean = My.Computer.FileSystem.FileExists(filename)
         ' A missing file leaves the current stations untouched.
-        If Not exists Then
+        If Not My.Computer.FileSystem.FileExists(filename) Then
             Exit Sub
         End If
         ' read in the file
@@ -217,7 +214,6 @@ Public Class clsStation
         ' The new sked goes at the end, and its position is returned.
         Dim index As Integer = Skeds.Length
         ReDim Preserve Skeds(index)
-        Skeds(index) = New clsSked()
         Skeds(index) = newSked
         Return index
     End Function
@@ -231,7 +227,6 @@ Public Class clsStation
             Dim i As Integer
             ' recreate
             For i = 0 To tempSked.Length - 1
-                tempSked(i) = New clsSked()
                 ' Same skip as in RemoveStation: the entry at index is left out and later entries
                 ' shift down one.
                 If lastIndex = index Then lastIndex = lastIndex + 1
@@ -242,7 +237,6 @@ Public Class clsStation
             ReDim Skeds(tempSked.Length - 1)
             ' get back values
             For i = 0 To tempSked.Length - 1
-                Skeds(i) = New clsSked()
                 Skeds(i) = tempSked(i)
             Next
         End If
